@@ -4,7 +4,7 @@ Public Class Form1
     Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         On Error Resume Next
         Dim urlPath As String = Reflection.Assembly.GetExecutingAssembly.GetName.CodeBase()
-        Dim p As System.IO.FileInfo = New System.IO.FileInfo(urlPath)
+        Dim p As System.IO.FileInfo = New System.IO.FileInfo(New Uri(urlPath).LocalPath)
         path = p.DirectoryName '获取程序所在路径
         Dim root As New DirectoryInfo(path + "\参数文件")
         Dim folders As DirectoryInfo() = root.GetDirectories("*") '查看参数文件下有多少个文件夹

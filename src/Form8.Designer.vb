@@ -74,9 +74,7 @@ Partial Class Form8
         '
         'spr
         '
-        Me.spr.DiscardNull = True
         Me.spr.DtrEnable = True
-        Me.spr.ParityReplace = CType(1, Byte)
         Me.spr.ReadBufferSize = 200
         Me.spr.ReadTimeout = 10000
         Me.spr.RtsEnable = True
@@ -294,9 +292,7 @@ Partial Class Form8
         '
         'SerialPort1
         '
-        Me.SerialPort1.DiscardNull = True
         Me.SerialPort1.DtrEnable = True
-        Me.SerialPort1.ParityReplace = CType(1, Byte)
         Me.SerialPort1.ReadBufferSize = 200
         Me.SerialPort1.ReadTimeout = 10000
         Me.SerialPort1.RtsEnable = True

@@ -70,7 +70,6 @@ Public Class Form8
     End Sub
 
     Private Sub ComboBox2_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox2.SelectedIndexChanged
-        Dim d1, d2, m As New Double
         Dim myReader As New IO.StreamReader(sFileName, System.Text.Encoding.Default)
         '//打开一个数据流阅读器
         n6 = 0
@@ -99,10 +98,6 @@ Public Class Form8
                     sdr1(n5) = hang(3)
                     sdr2(n5) = hang(4)
                     sdxyc(n5) = hang(5)
-                    d1 = Int(Val(hang(1)))
-                    d2 = Int((Val(hang(1)) - d1) * 100) / 60
-                    m = (Val(hang(1)) * 100 - Int(Val(hang(1)) * 100)) / 36
-                    xyfwj(1) = (d1 + d2 + m) * Math.PI / 180
                     If n5 > 0 Then
                         sdxyk(n5) = sdxyk(n5 - 1) + sdxyc(n5 - 1)
                     End If

@@ -115,9 +115,7 @@ Partial Class Form9
         '
         'spr
         '
-        Me.spr.DiscardNull = True
         Me.spr.DtrEnable = True
-        Me.spr.ParityReplace = CType(1, Byte)
         Me.spr.ReadBufferSize = 200
         Me.spr.ReadTimeout = 10000
         Me.spr.RtsEnable = True
