@@ -492,13 +492,13 @@ Public Class Form9
             ' Measured elevation minus the design surface at |m|, plus layer thickness. Example:
             ' zzb 101, gaochen 100, |m| 5, 隔离带 1, crossfall -0.02, thickness 0.3 gives 1.38, shown
             ' as "下1.38米".
-            u = Math.Round((zzb - gaochen - (Math.Abs(m) - 隔离带) * 路基横坡) + 结构层厚.Text, 3)
+            Dim 挂线 As Decimal = Math.Round((zzb - gaochen - (Math.Abs(m) - 隔离带) * 路基横坡) + 结构层厚.Text, 3)
 
 
-            If u > 0 Then
-                挂线高度.Text = "下" + CStr(Math.Round(Math.Abs(u), 3)) + "米"
+            If 挂线 > 0 Then
+                挂线高度.Text = "下" + CStr(Math.Round(Math.Abs(挂线), 3)) + "米"
             Else
-                挂线高度.Text = "上" + CStr(Math.Round(Math.Abs(u), 3)) + "米"
+                挂线高度.Text = "上" + CStr(Math.Round(Math.Abs(挂线), 3)) + "米"
             End If
 
         End If
