@@ -118,6 +118,7 @@ Public Class Form1
             End If
             n3 += 1
         Loop While n3 <= 300
+        sr2.Close()
         ReDim sjdk(n3 - 1), sjdh(n3 - 1), sjdr(n3 - 1), sjdt(n3 - 2), jdi1(n3 - 2), jdi2(n3 - 2), sqd(n3 - 1)
 
         Dim sr As New StreamReader(sFileName, System.Text.Encoding.Default)
@@ -154,6 +155,7 @@ Public Class Form1
         Next
 
 
+        ComboBox2.Items.Clear()
         sFileName = path + "\参数文件\" + lujing + "\导线点参数.txt"
         Dim dx As FileInfo = New FileInfo(sFileName)
         If Not dx.Exists Then
@@ -164,6 +166,7 @@ Public Class Form1
                 GoTo 100
             End If
         End If
+        有无导线参数 = True
 
         Dim sr4 As New StreamReader(sFileName, System.Text.Encoding.Default)
         al = sr4.ReadLine
@@ -217,6 +220,7 @@ Public Class Form1
             End If
             n2 += 1
         Loop While n2 <= 300
+        sr.Close()
         ReDim dlqk(n2), dlhk(n2)
         Dim sr1ing As New StreamReader(sFileName, System.Text.Encoding.Default)
         al = sr1ing.ReadLine
@@ -263,6 +267,7 @@ Public Class Form1
             End If
             n5 += 1
         Loop While n5 <= 1000
+        sr.Close()
         ' xyk has one more slot so that xyk(i + 1) is always the end chainage of element i.
         ReDim xyk(n5 + 1), xyx(n5), xyy(n5), xyfwj(n5), xyr1(n5), xyr2(n5), xycd(n5)
         Dim sr1ing As New StreamReader(sFileName, System.Text.Encoding.Default)
@@ -325,6 +330,7 @@ Public Class Form1
             End If
             n1 += 1
         Loop While n1 <= 1000
+        sr2.Close()
         ReDim 起点里程(n1), 交点里程(n1 + 1), 交点X(n1 + 1), 交点Y(n1 + 1)
         ReDim LS1(n1), LS2(n1), 交点半径(n1), T1(n1), T2(n1), B1(n1)
         ReDim B2(n1), M1(n1), M2(n1), P1(n1), P2(n1)
@@ -430,7 +436,7 @@ Public Class Form1
     Private Sub ComboBox2_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox2.SelectedIndexChanged
         If 有无导线参数 = False Then Exit Sub
         On Error Resume Next
-        Dim sr2 As New StreamReader(path + "\参数文件\" + lujing + "\导线点参数.txt", System.Text.Encoding.Default)
+        Dim sr2 As New StreamReader(导线点文件(), System.Text.Encoding.Default)
         al = sr2.ReadLine
         For i = 1 To dxdn
             al = sr2.ReadLine
@@ -721,9 +727,13 @@ Public Class Form1
             MsgBox("你还有坐标数据或点号未输入")
             Exit Sub
         End If
-        Dim sr2 As New StreamReader(path + "\参数文件\" + lujing + "\导线点参数.txt", System.Text.Encoding.Default)
+        Dim 文件 As String = 导线点文件()
+        ' A project without control points gets a new file with its header line.
+        If Not File.Exists(文件) Then File.WriteAllText(文件, "点号,X,Y,Z" + vbCrLf, System.Text.Encoding.Default)
+        Dim sr2 As New StreamReader(文件, System.Text.Encoding.Default)
         al = sr2.ReadLine
-        ' The duplicate check covers the dxdn rows counted when the project was loaded.
+        ' The duplicate check covers the dxdn rows counted when the project was loaded, and those
+        ' added since.
         For i = 1 To dxdn
             al = sr2.ReadLine
             hang = Split(al, ",")
@@ -735,14 +745,24 @@ Public Class Form1
         Next
         sr2.Close()
 
-        Dim sw As StreamWriter = New StreamWriter(path + "\参数文件\" + lujing + "\导线点参数.txt", True, System.Text.Encoding.Default)
+        Dim sw As StreamWriter = New StreamWriter(文件, True, System.Text.Encoding.Default)
         Using sw
             sw.WriteLine(ComboBox2.Text + "," + TextBox1.Text + "," + TextBox2.Text + "," + TextBox3.Text)
+            dxdn += 1
             MsgBox("已加入新的导线点！")
             sw.Close()
         End Using
 
     End Sub
+
+    ''' <summary>
+    ''' The project's control-point file as loading finds it: the .txt, else the .csv, else the
+    ''' .txt to be made.
+    ''' </summary>
+    Function 导线点文件() As String
+        导线点文件 = path + "\参数文件\" + lujing + "\导线点参数.txt"
+        If Not File.Exists(导线点文件) And File.Exists(path + "\参数文件\" + lujing + "\导线点参数.csv") Then 导线点文件 = path + "\参数文件\" + lujing + "\导线点参数.csv"
+    End Function
 
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
         ' These are the same three modes as for Form8, applied to Form9's fields.

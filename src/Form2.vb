@@ -26,7 +26,7 @@ Public Class Form2
         Form1.标高()
         If Err.Number <> 0 Then
             Err.Clear()
-            MsgBox("输入的里程超出线路范围！", MsgBoxStyle.AbortRetryIgnore + MsgBoxStyle.YesNo, "提示")
+            MsgBox("输入的里程超出线路范围！", MsgBoxStyle.OkOnly, "提示")
             Exit Sub
         End If
         If jsff = 1 Then

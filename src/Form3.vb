@@ -26,7 +26,7 @@ Public Class Form3
         Call Form1.计算桩号()
         If Err.Number <> 0 Then
             Err.Clear()
-            MsgBox("输入的坐标位数不匹配！", MsgBoxStyle.YesNo + MsgBoxStyle.AbortRetryIgnore, "提示")
+            MsgBox("输入的坐标位数不匹配！", MsgBoxStyle.OkOnly, "提示")
             Exit Sub
         End If
         TextBox4.Text = Math.Round(k, 3)
@@ -42,7 +42,7 @@ Public Class Form3
             fws.WriteLine(ss & "," & TextBox4.Text & "," & TextBox5.Text & "," & TextBox1.Text & "," & TextBox2.Text & "," & TextBox3.Text & "," & TextBox6.Text & "," & TextBox7.Text)
         End Using
         If Err.Number <> 0 Then
-            MsgBox(Err.Description, MsgBoxStyle.YesNo + MsgBoxStyle.AbortRetryIgnore, "出错提示！")
+            MsgBox(Err.Description, MsgBoxStyle.OkOnly, "出错提示！")
         End If
     End Sub
 

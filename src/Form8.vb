@@ -36,7 +36,7 @@ Public Class Form8
         Call 线元法积分计算()
         grf3ok(0) = c
         grf3ok(1) = d
-        ' max ends as the largest of pst2 and every c, so the top of the drawing sits 10 px below
+        ' max ends as the largest of pst1 and every c, so the top of the drawing sits 10 px below
         ' the image top. Screen y is height flipped.
         If c > max Then
             max = c
@@ -70,45 +70,46 @@ Public Class Form8
     End Sub
 
     Private Sub ComboBox2_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox2.SelectedIndexChanged
-        Dim myReader As New IO.StreamReader(sFileName, System.Text.Encoding.Default)
-        '//打开一个数据流阅读器
-        n6 = 0
-        Do
-            ' ReadLine returns Nothing at end of file, and VB compares Nothing equal to "", so
-            ' both a blank line and end of file stop reading.
-            al = myReader.ReadLine()
-            '//读取第1行数据，并赋给字符串变量al
-            If al = "" Then        '//如果读取失败，则系统关闭阅读器
-                myReader.Close()
-                Exit Do
-            End If
-            hang = Split(al, ",")
-            If hang(0) = ComboBox2.Text Then
-                sdpj = Val(hang(2))
-                ' A header line holds name, element count and sdpj. sdxygs is the last index, so
-                ' count lines of x, y, azimuth, r1, r2, length follow.
-                sdxygs = Val(hang(1)) - 1
-                ReDim sdx(sdxygs), sdy(sdxygs), sdfw(sdxygs), sdr1(sdxygs), sdr2(sdxygs), sdxyc(sdxygs), sdxyk(sdxygs), sdxyzd(sdxygs)
-                For n5 As Integer = 0 To sdxygs
-                    al = myReader.ReadLine()
-                    hang = Split(al, ",")
-                    sdx(n5) = hang(0)
-                    sdy(n5) = hang(1)
-                    sdfw(n5) = hang(2)
-                    sdr1(n5) = hang(3)
-                    sdr2(n5) = hang(4)
-                    sdxyc(n5) = hang(5)
-                    If n5 > 0 Then
-                        sdxyk(n5) = sdxyk(n5 - 1) + sdxyc(n5 - 1)
-                    End If
-                    sdxyzd(n5) = sdxyk(n5) + sdxyc(n5)
-                Next
-                myReader.Close()
-                '//关闭阅读器
-                Exit Do
-            End If
-            n6 = n6 + 1
-        Loop Until n6 > 1000
+        Using myReader As New IO.StreamReader(sFileName, System.Text.Encoding.Default)
+            '//打开一个数据流阅读器
+            n6 = 0
+            Do
+                ' ReadLine returns Nothing at end of file, and VB compares Nothing equal to "", so
+                ' both a blank line and end of file stop reading.
+                al = myReader.ReadLine()
+                '//读取第1行数据，并赋给字符串变量al
+                If al = "" Then        '//如果读取失败，则系统关闭阅读器
+                    myReader.Close()
+                    Exit Do
+                End If
+                hang = Split(al, ",")
+                If hang(0) = ComboBox2.Text Then
+                    sdpj = Val(hang(2))
+                    ' A header line holds name, element count and sdpj. sdxygs is the last index, so
+                    ' count lines of x, y, azimuth, r1, r2, length follow.
+                    sdxygs = Val(hang(1)) - 1
+                    ReDim sdx(sdxygs), sdy(sdxygs), sdfw(sdxygs), sdr1(sdxygs), sdr2(sdxygs), sdxyc(sdxygs), sdxyk(sdxygs), sdxyzd(sdxygs)
+                    For n5 As Integer = 0 To sdxygs
+                        al = myReader.ReadLine()
+                        hang = Split(al, ",")
+                        sdx(n5) = hang(0)
+                        sdy(n5) = hang(1)
+                        sdfw(n5) = hang(2)
+                        sdr1(n5) = hang(3)
+                        sdr2(n5) = hang(4)
+                        sdxyc(n5) = hang(5)
+                        If n5 > 0 Then
+                            sdxyk(n5) = sdxyk(n5 - 1) + sdxyc(n5 - 1)
+                        End If
+                        sdxyzd(n5) = sdxyk(n5) + sdxyc(n5)
+                    Next
+                    myReader.Close()
+                    '//关闭阅读器
+                    Exit Do
+                End If
+                n6 = n6 + 1
+            Loop Until n6 > 1000
+        End Using
     End Sub
 
     Sub 计算桩号()
@@ -127,7 +128,7 @@ Loop1:
         k = k + s
         If k < -5 Or k > sdxyzd(sdxygs) + 10 Then
             TextBox9.Text = ""
-            MsgBox("无法计算此数据" & vbCrLf & "测点离断面太远" & vbCrLf & "或者断面为封闭环形造成无法反算", MsgBoxStyle.YesNo + MsgBoxStyle.AbortRetryIgnore, "数据提示！")
+            MsgBox("无法计算此数据" & vbCrLf & "测点离断面太远" & vbCrLf & "或者断面为封闭环形造成无法反算", MsgBoxStyle.OkOnly, "数据提示！")
             Exit Sub
         End If
         If Math.Abs(s) > 0.0005 Then
@@ -220,10 +221,11 @@ Loopa:
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         If ComboBox2.Text = "" Then
-            MsgBox("请先选择测量的断面名称！", MsgBoxStyle.YesNo + MsgBoxStyle.AbortRetryIgnore, "操作提示！")
+            MsgBox("请先选择测量的断面名称！", MsgBoxStyle.OkOnly, "操作提示！")
             Exit Sub
         End If
-        ' From here on, errors are skipped. Err.Number is checked only after Form1.计算桩号.
+        ' From here on, errors are skipped. Err.Number is checked after Form1.计算桩号, after
+        ' Form1.标高 and at the end.
         On Error Resume Next
         If Form1.ComboBox8.Text = "联机测量" Then
             MsgBox("试用版无联机测量功能" & vbCrLf & "如果你喜欢本程序" & vbCrLf & "联系QQ10000001", MsgBoxStyle.YesNo + MsgBoxStyle.AbortRetryIgnore, "注册提示！")
@@ -251,7 +253,7 @@ Loopa:
             y = TextBox7.Text
             Call Form1.计算桩号()
             If Err.Number <> 0 Then
-                MsgBox("输入的坐标位数不匹配！", MsgBoxStyle.YesNo + MsgBoxStyle.AbortRetryIgnore, "提示")
+                MsgBox("输入的坐标位数不匹配！", MsgBoxStyle.OkOnly, "提示")
                 Exit Sub
             End If
             TextBox1.Text = Math.Round(k, 3)
@@ -286,6 +288,10 @@ Loopa:
                 End If
             Next
             Call Form1.标高()
+            If Err.Number <> 0 Then
+                MsgBox("输入的里程超出线路范围！", MsgBoxStyle.OkOnly, "提示")
+                Exit Sub
+            End If
             If jsff = 1 Then
                 Call Form1.交点法中桩坐标()
             Else
@@ -306,8 +312,12 @@ Loopa:
         Call 计算桩号()
         pst1 = Val(TextBox3.Text)
         pst2 = Val(TextBox2.Text)
-        max = pst2
+        max = pst1
         Call 绘图()
+        If Err.Number <> 0 Then
+            TextBox9.Text = ""
+            MsgBox(Err.Description, MsgBoxStyle.OkOnly, "出错提示！")
+        End If
     End Sub
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
@@ -318,7 +328,7 @@ Loopa:
         End Using
         '//关闭流写对象
         If Err.Number <> 0 Then
-            MsgBox(Err.Description, MsgBoxStyle.YesNo + MsgBoxStyle.AbortRetryIgnore, "出错提示！")
+            MsgBox(Err.Description, MsgBoxStyle.OkOnly, "出错提示！")
         End If
     End Sub
 
@@ -368,24 +378,25 @@ Loopa:
                 Exit Sub
             End If
         End If
-        Dim myReader As New IO.StreamReader(sFileName, System.Text.Encoding.Default)
-        '//打开一个数据流阅读器
-        n6 = 0
-        Do
-            al = myReader.ReadLine()
-            '//读取第1行数据，并赋给字符串变量al
-            If al = "" Then        '//如果读取失败，则系统关闭阅读器
-                myReader.Close()
-                Exit Do
-            End If
-            hang = Split(al, ",")
-            ' Only header lines have exactly three fields; element lines have six and are not
-            ' listed.
-            If UBound(hang) = 2 Then
-                ComboBox2.Items.Add(hang(0))
-            End If
-            n6 = n6 + 1
-        Loop Until n6 > 1000
+        Using myReader As New IO.StreamReader(sFileName, System.Text.Encoding.Default)
+            '//打开一个数据流阅读器
+            n6 = 0
+            Do
+                al = myReader.ReadLine()
+                '//读取第1行数据，并赋给字符串变量al
+                If al = "" Then        '//如果读取失败，则系统关闭阅读器
+                    myReader.Close()
+                    Exit Do
+                End If
+                hang = Split(al, ",")
+                ' Only header lines have exactly three fields; element lines have six and are not
+                ' listed.
+                If UBound(hang) = 2 Then
+                    ComboBox2.Items.Add(hang(0))
+                End If
+                n6 = n6 + 1
+            Loop Until n6 > 1000
+        End Using
 
     End Sub
 

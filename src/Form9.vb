@@ -271,7 +271,7 @@ Public Class Form9
             Form1.计算桩号()
             If Err.Number <> 0 Then
                 Err.Clear()
-                MsgBox("输入的坐标位数不匹配！", MsgBoxStyle.AbortRetryIgnore + MsgBoxStyle.YesNo, "提示")
+                MsgBox("输入的坐标位数不匹配！", MsgBoxStyle.OkOnly, "提示")
                 Exit Sub
             End If
 
@@ -319,7 +319,7 @@ Public Class Form9
             Form1.标高()
             If Err.Number <> 0 Then
                 Err.Clear()
-                MsgBox("输入的里程超出线路范围！", MsgBoxStyle.AbortRetryIgnore + MsgBoxStyle.YesNo, "提示")
+                MsgBox("输入的里程超出线路范围！", MsgBoxStyle.OkOnly, "提示")
                 Exit Sub
             End If
             If jsff = 1 Then
@@ -373,6 +373,13 @@ Public Class Form9
         End If
         挖填高度.Text = Math.Round(wtzgd, 3)
         边坡计算()
+        If Err.Number <> 0 Then
+            Err.Clear()
+            理论宽度.Text = ""
+            改桩距离.Text = ""
+            挂线高度.Text = ""
+            MsgBox("本里程无法计算边坡，请查看边坡参数！", MsgBoxStyle.OkOnly, "提示")
+        End If
 
     End Sub
     ''' <summary>
@@ -434,7 +441,8 @@ Public Class Form9
         TextBox1.Text = ""
 
         ' Walk the slope levels outward. If the remaining height is less than this level's height,
-        ' the toe lies on this level and u gains remaining × ratio. Otherwise the level's height
+        ' or this is the last level, which has no platform, the toe lies on this level and u gains
+        ' remaining × ratio. Otherwise the level's height
         ' and platform are used up. Example: remaining 10, level height 8, ratio 1.5, platform 2,
         ' 基本参数(8) = 0: u gains 2 + 12 and the remaining height drops to 2.
         For n19 = c1 To c2 Step + 3
@@ -442,7 +450,7 @@ Public Class Form9
             坡比 = 1 * 边坡参数(i - 1, n19 + 1) + 1 * lcc * (1 * 边坡参数(i, n19 + 1) - 1 * 边坡参数(i - 1, n19 + 1)) / duan
             边坡(((n19 - c1) / 3 + 1), 2) = 边坡高
             边坡(((n19 - c1) / 3 + 1), 3) = 坡比
-            If wtzgd < 边坡高 Then
+            If wtzgd < 边坡高 Or n19 = c2 Then
                 u = u + wtzgd * 坡比
 
                 ' A stake beyond the toe moves inward. Example: m -20, u 18 gives "内移 2米".
@@ -509,6 +517,8 @@ Public Class Form9
         ' drop.
         If (n19 - c1) / 3 > 0 Then
             Me.MenuItem2.Enabled = 1
+        Else
+            Me.MenuItem2.Enabled = 0
         End If
     End Sub
     ''' <summary>
@@ -641,7 +651,7 @@ Public Class Form9
 
     Private Sub MenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem1.Click
 
-        MsgBox(断面提示, MsgBoxStyle.AbortRetryIgnore + MsgBoxStyle.YesNo, "断面提示！")
+        MsgBox(断面提示, MsgBoxStyle.OkOnly, "断面提示！")
     End Sub
 
     Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button5.Click
@@ -667,6 +677,8 @@ Public Class Form9
 
         Form1.标高()
         轨项标高.Text = Math.Round(gaochen, 3)
+        ' As in Button1_Click_1, the road-width tables take the entered chainage.
+        k = Me.TextBox6.Text
 
         路幅计算()
         TextBox1.Text = "查询为本里程"

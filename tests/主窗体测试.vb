@@ -31,6 +31,16 @@ Public Class 主窗体测试
         Dim f = 打开项目(交点法)
         f.ComboBox2.SelectedIndex = f.ComboBox2.Items.IndexOf("D2")
         Assert.Equal({"3600", "5700", "110"}, {f.TextBox1.Text, f.TextBox2.Text, f.TextBox3.Text})
+        ' Another project lists only its own points.
+        f.ComboBox1.SelectedIndex = f.ComboBox1.Items.IndexOf(线元法)
+        Assert.Equal({"K1", "K2"}, f.ComboBox2.Items.Cast(Of String).ToArray())
+        ' After a project without points, one that has them only as .csv.
+        另建项目("无导线", Nothing, Sub() 另建项目("仅csv", "导线点参数.csv", Sub()
+                                                                   f = 打开项目("无导线")
+                                                                   Assert.Empty(运行(Sub() f.ComboBox1.SelectedIndex = f.ComboBox1.Items.IndexOf("仅csv")))
+                                                                   Assert.Empty(运行(Sub() f.ComboBox2.SelectedIndex = f.ComboBox2.Items.IndexOf("D1")))
+                                                                   Assert.Equal({"3200", "5300", "102.5"}, {f.TextBox1.Text, f.TextBox2.Text, f.TextBox3.Text})
+                                                               End Sub))
     End Sub
 
     <Fact>
@@ -44,13 +54,23 @@ Public Class 主窗体测试
                         f.TextBox3.Text = "104.2"
                         Assert.Equal({"已加入新的导线点！"}, 运行(AddressOf f.Button5.PerformClick))
                         Assert.Equal("D9,3300,5400,104.2", 末行(导线))
-                        ' A point number already in the file is refused.
-                        f.ComboBox2.Text = "D1"
+                        ' A point number already in the file, the one just added too, is refused.
+                        f.ComboBox2.Text = "D9"
                         Assert.Equal({"你输入的点号和已有导线点号重复，请重新输入"}, 运行(AddressOf f.Button5.PerformClick))
                         f.TextBox3.Text = ""
                         Assert.Equal({"你还有坐标数据或点号未输入"}, 运行(AddressOf f.Button5.PerformClick))
                         Assert.Equal(4, IO.File.ReadAllLines(导线).Length)
                     End Sub)
+        ' A project without control points gets the file.
+        另建项目("无导线", Nothing, Sub()
+                                    f = 打开项目("无导线")
+                                    f.ComboBox2.Text = "N1"
+                                    f.TextBox1.Text = "3300"
+                                    f.TextBox2.Text = "5400"
+                                    f.TextBox3.Text = "104.2"
+                                    Assert.Equal({"已加入新的导线点！"}, 运行(AddressOf f.Button5.PerformClick))
+                                    Assert.Equal({"点号,X,Y,Z", "N1,3300,5400,104.2"}, IO.File.ReadAllLines(文件("参数文件", "无导线", "导线点参数.txt")))
+                                End Sub)
     End Sub
 
     <Fact>

@@ -70,6 +70,28 @@ Module 项目工具
         End Try
     End Sub
 
+    ''' <summary>
+    ''' Runs a step with a copy of the 交点法 sample named 名称 beside the others, its control points
+    ''' under the file name given (Nothing: none), and removes the copy afterwards.
+    ''' </summary>
+    Sub 另建项目(ByVal 名称 As String, ByVal 导线点文件名 As String, ByVal 步骤 As Action)
+        Dim 参数 = IO.Path.Combine(IO.Path.GetDirectoryName(New Uri(GetType(道路速测.Form1).Assembly.CodeBase).LocalPath), "参数文件")
+        Dim 目录 = IO.Path.Combine(参数, 名称)
+        Try
+            IO.Directory.CreateDirectory(目录)
+            For Each 源 In IO.Directory.GetFiles(IO.Path.Combine(参数, "交点法示例"))
+                Dim 名 = IO.Path.GetFileName(源)
+                If 名 = "导线点参数.txt" Then 名 = 导线点文件名
+                If 名 IsNot Nothing Then IO.File.Copy(源, IO.Path.Combine(目录, 名))
+            Next
+            步骤()
+        Finally
+            IO.Directory.Delete(目录, True)
+            Dim 保存 = IO.Path.Combine(参数, "..", "保存文件", 名称)
+            If IO.Directory.Exists(保存) Then IO.Directory.Delete(保存, True)
+        End Try
+    End Sub
+
     Function 末行(ByVal 路径 As String) As String
         Return IO.File.ReadAllLines(路径).Last()
     End Function

@@ -50,6 +50,20 @@ Public Class 路基测试
         Dim f = 按桩号("-5", "110")
         Assert.Equal({"挖方总高度", "8.928", "25.359"}, {f.Label3.Text, f.挖填高度.Text, f.理论宽度.Text})
         Assert.Equal("25.859", 按桩号("5", "110").理论宽度.Text)
+        ' Fill 31.0625 is more than both levels: the last level takes the 25.0625 left, at 1:1.75.
+        Assert.Equal({"67.359", "外移 62.359米"}, {按桩号("5", "70").理论宽度.Text, 窗体.Form9.改桩距离.Text})
+    End Sub
+
+    <Fact>
+    Sub 边坡参数无此里程()
+        Dim 右填方 = 文件("参数文件", 交点法, "右幅填方参数.csv")
+        保留文件(右填方, Sub()
+                          IO.File.WriteAllLines(右填方, IO.File.ReadAllLines(右填方).Take(2).Concat({"1050,6,1.5,2,20,1.75"}))
+                          Dim f = 按桩号("-5", "95")
+                          f.偏距.Text = "5"
+                          Assert.Equal({"本里程无法计算边坡，请查看边坡参数！"}, 运行(AddressOf f.Button1.PerformClick))
+                          Assert.Equal({"", ""}, {f.理论宽度.Text, f.改桩距离.Text})
+                      End Sub)
     End Sub
 
     <Fact>
@@ -69,6 +83,17 @@ Public Class 路基测试
         f.偏距.Text = "5"
         Assert.Empty(运行(AddressOf f.Button5.PerformClick))
         Assert.Equal("查询为本里程右幅：" & vbCrLf & "路基横坡度：-0.02" & vbCrLf & "挖方路基宽:12m路肩标高:101.072" & vbCrLf & "填方路基宽:12.5m路肩标高:101.062" & vbCrLf, f.TextBox1.Text)
+        ' Past the chain break 1200 → 1220 the widths go by the stated chainage: widening 1 m per
+        ' 1000 m gives 1.3 at 1300.
+        Dim 右路幅 = 文件("参数文件", 交点法, "右路幅参数.csv")
+        保留文件(右路幅, Sub()
+                          IO.File.WriteAllLines(右路幅, {"里程,加宽,隔离带,横坡,路肩宽", "0,0,1,-0.02,0.75", "5000,5,1,-0.02,0.75"})
+                          f = 打开路基("输入桩号")
+                          f.TextBox6.Text = "1300"
+                          f.偏距.Text = "5"
+                          Assert.Empty(运行(AddressOf f.Button5.PerformClick))
+                          Assert.Contains("挖方路基宽:13.3m", f.TextBox1.Text)
+                      End Sub)
     End Sub
 
     <Fact>

@@ -27,6 +27,10 @@ Public Class 隧道测试
         ' Each empty required field gives its message.
         f.TextBox8.Text = ""
         Assert.Equal({"请输入实测标高"}, 运行(AddressOf f.Button1.PerformClick))
+        ' A chainage past the vertical curve data is refused, not worked out from stale values.
+        f.TextBox1.Text = "5000"
+        f.TextBox8.Text = "108.8"
+        Assert.Equal({"输入的里程超出线路范围！"}, 运行(AddressOf f.Button1.PerformClick))
     End Sub
 
     <Fact>
