@@ -552,6 +552,9 @@ Public Class Form1
                 Exit For
             End If
         Next
+        ' Off the route, c, d and w would keep their old values and 计算桩号 would search without
+        ' end, so this raises the error that 交点法中桩坐标 gives there.
+        If i > n5 Then Err.Raise(9)
 
 
     End Sub

@@ -66,5 +66,10 @@ Public Class 规则测试
         f1.计算桩号()
         Assert.Equal(850D, k)
         Assert.Equal(0D, m)
+        ' A point before the start is refused, not searched for without end.
+        x = 1900
+        y = 2950
+        Dim 反算 = Threading.Tasks.Task.Run(AddressOf f1.计算桩号)
+        Assert.Throws(Of AggregateException)(Function() 反算.Wait(5000))
     End Sub
 End Class
