@@ -231,7 +231,7 @@ Public Class Form9
 
     Private Sub Button1_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         ' Errors do not stop the handler. Err.Number is checked after the Form1 calls to report
-        ' bad input.
+        ' bad input, and after 边坡计算.
         On Error Resume Next
 
         If Form1.ComboBox8.Text = "联机测量" Then
@@ -442,9 +442,9 @@ Public Class Form9
 
         ' Walk the slope levels outward. If the remaining height is less than this level's height,
         ' or this is the last level, which has no platform, the toe lies on this level and u gains
-        ' remaining × ratio. Otherwise the level's height
-        ' and platform are used up. Example: remaining 10, level height 8, ratio 1.5, platform 2,
-        ' 基本参数(8) = 0: u gains 2 + 12 and the remaining height drops to 2.
+        ' remaining × ratio. Otherwise the level's height and platform are used up. Example:
+        ' remaining 10, level height 8, ratio 1.5, platform 2, 基本参数(8) = 0: u gains 2 + 12 and the
+        ' remaining height drops to 2.
         For n19 = c1 To c2 Step + 3
             边坡高 = 1 * 边坡参数(i - 1, n19) + 1 * lcc * (1 * 边坡参数(i, n19) - 1 * 边坡参数(i - 1, n19)) / duan
             坡比 = 1 * 边坡参数(i - 1, n19 + 1) + 1 * lcc * (1 * 边坡参数(i, n19 + 1) - 1 * 边坡参数(i - 1, n19 + 1)) / duan
