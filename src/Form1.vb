@@ -222,15 +222,15 @@ Public Class Form1
         Loop While n2 <= 300
         sr.Close()
         ReDim dlqk(n2), dlhk(n2)
-        Dim sr1ing As New StreamReader(sFileName, System.Text.Encoding.Default)
-        al = sr1ing.ReadLine
+        Dim sr1 As New StreamReader(sFileName, System.Text.Encoding.Default)
+        al = sr1.ReadLine
         For i = 1 To n2
-            al = sr1ing.ReadLine
+            al = sr1.ReadLine
             hang = Split(al, ",")
             dlqk(i) = hang(0)
             dlhk(i) = hang(1)
         Next
-        sr1ing.Close()
+        sr1.Close()
 
     End Sub
     Sub 读取平面参数()
@@ -270,19 +270,19 @@ Public Class Form1
         sr.Close()
         ' xyk has one more slot so that xyk(i + 1) is always the end chainage of element i.
         ReDim xyk(n5 + 1), xyx(n5), xyy(n5), xyfwj(n5), xyr1(n5), xyr2(n5), xycd(n5)
-        Dim sr1ing As New StreamReader(sFileName, System.Text.Encoding.Default)
+        Dim sr1 As New StreamReader(sFileName, System.Text.Encoding.Default)
 
         xycd(0) = 0
-        al = sr1ing.ReadLine
+        al = sr1.ReadLine
         hang = Split(al, ",")
         xyk(1) = Val(hang(1))
-        al = sr1ing.ReadLine
+        al = sr1.ReadLine
         hang = Split(al, ",")
         xyx(1) = Val(hang(1))
-        al = sr1ing.ReadLine
+        al = sr1.ReadLine
         hang = Split(al, ",")
         xyy(1) = Val(hang(1))
-        al = sr1ing.ReadLine
+        al = sr1.ReadLine
         hang = Split(al, ",")
         ' The azimuth is read as degrees with two-digit minutes and then seconds after the point.
         ' For example, 123.4530 gives 123 + 45/60 + 30/3600 = 123.758333 degrees.
@@ -290,14 +290,14 @@ Public Class Form1
         fen = Int((Val(hang(1)) - du) * 100) / 60
         miao = (Val(hang(1)) * 100 - Int(Val(hang(1)) * 100)) / 36
         xyfwj(1) = (du + fen + miao) * Math.PI / 180
-        al = sr1ing.ReadLine
-        al = sr1ing.ReadLine
+        al = sr1.ReadLine
+        al = sr1.ReadLine
         hang = Split(al, ",")
         xyr1(1) = Val(hang(0))
         xyr2(1) = Val(hang(1))
         xycd(1) = Val(hang(2))
         For i2 = 2 To n5
-            al = sr1ing.ReadLine
+            al = sr1.ReadLine
             hang = Split(al, ",")
             xyk(i2) = xyk(i2 - 1) + xycd(i2 - 1)
             xyr1(i2) = Val(hang(0))
@@ -314,7 +314,7 @@ Public Class Form1
         Next
         ' This is the end of the last element, which 线元法积分计算 and 计算桩号 use as the upper bound.
         xyk(n5 + 1) = xyk(n5) + xycd(n5)
-        sr1ing.Close()
+        sr1.Close()
     End Sub
     Sub 交点法参数()
 

@@ -27,15 +27,15 @@ Public Class Form8
     Public Sub 绘图()
         ' Holds one (c, d) pair per whole unit of outline length, plus the exact end. An end of
         ' 12.4 gives k = 0..12 and 12.4, in indices 0..27.
-        Dim grf3ok(2 * Int(sdxyzd(sdxygs)) + 3) As Double
+        Dim 断面点(2 * Int(sdxyzd(sdxygs)) + 3) As Double
         Dim bmp As New Bitmap(PictureBox1.Width, PictureBox1.Height)
         Dim g As Graphics = Graphics.FromImage(bmp)
         Dim p As New Pen(Color.Red, 2)
         g.Clear(Color.FromArgb(128, 128, 255))
         k = 0
         Call 线元法积分计算()
-        grf3ok(0) = c
-        grf3ok(1) = d
+        断面点(0) = c
+        断面点(1) = d
         ' max ends as the largest of pst1 and every c, so the top of the drawing sits 10 px below
         ' the image top. Screen y is height flipped.
         If c > max Then
@@ -45,22 +45,22 @@ Public Class Form8
         For d1 = 1 To Int(sdxyzd(sdxygs))
             k = d1
             Call 线元法积分计算()
-            grf3ok(d1 * 2) = c
-            grf3ok(d1 * 2 + 1) = d
+            断面点(d1 * 2) = c
+            断面点(d1 * 2 + 1) = d
             If c > max Then
                 max = c
             End If
         Next
         k = sdxyzd(sdxygs)
         Call 线元法积分计算()
-        grf3ok(UBound(grf3ok) - 1) = c
-        grf3ok(UBound(grf3ok)) = d
+        断面点(UBound(断面点) - 1) = c
+        断面点(UBound(断面点)) = d
         If c > max Then
             max = c
         End If
         Dim d3 As Integer
-        For d3 = 2 To UBound(grf3ok) Step 2
-            g.DrawLine(p, CSng(pst5 + grf3ok(d3 - 1) * Val(TextBox5.Text)), CSng(10 + (max - grf3ok(d3 - 2)) * Val(TextBox5.Text)), CSng(pst5 + grf3ok(d3 + 1) * Val(TextBox5.Text)), CSng(10 + (max - grf3ok(d3)) * Val(TextBox5.Text)))
+        For d3 = 2 To UBound(断面点) Step 2
+            g.DrawLine(p, CSng(pst5 + 断面点(d3 - 1) * Val(TextBox5.Text)), CSng(10 + (max - 断面点(d3 - 2)) * Val(TextBox5.Text)), CSng(pst5 + 断面点(d3 + 1) * Val(TextBox5.Text)), CSng(10 + (max - 断面点(d3)) * Val(TextBox5.Text)))
         Next
         p.Color = Color.Lime
         ' Green cross with 5 px arms at offset pst2 and height difference pst1.

@@ -40,7 +40,7 @@ Partial Class Form9
         Me.理论宽度 = New System.Windows.Forms.TextBox
         Me.Label11 = New System.Windows.Forms.Label
         Me.Label3 = New System.Windows.Forms.Label
-        Me.轨项标高 = New System.Windows.Forms.TextBox
+        Me.设计标高 = New System.Windows.Forms.TextBox
         Me.Label7 = New System.Windows.Forms.Label
         Me.TextBox10 = New System.Windows.Forms.TextBox
         Me.TextBox11 = New System.Windows.Forms.TextBox
@@ -222,14 +222,14 @@ Partial Class Form9
         Me.Label3.Text = "挖填总高度"
         Me.Label3.TextAlign = System.Drawing.ContentAlignment.TopRight
         '
-        '轨项标高
+        '设计标高
         '
-        Me.轨项标高.BackColor = System.Drawing.Color.BurlyWood
-        Me.轨项标高.ForeColor = System.Drawing.Color.Black
-        Me.轨项标高.Location = New System.Drawing.Point(167, 16)
-        Me.轨项标高.Name = "轨项标高"
-        Me.轨项标高.Size = New System.Drawing.Size(64, 21)
-        Me.轨项标高.TabIndex = 366
+        Me.设计标高.BackColor = System.Drawing.Color.BurlyWood
+        Me.设计标高.ForeColor = System.Drawing.Color.Black
+        Me.设计标高.Location = New System.Drawing.Point(167, 16)
+        Me.设计标高.Name = "设计标高"
+        Me.设计标高.Size = New System.Drawing.Size(64, 21)
+        Me.设计标高.TabIndex = 366
         '
         'Label7
         '
@@ -366,7 +366,7 @@ Partial Class Form9
         Me.Controls.Add(Me.理论宽度)
         Me.Controls.Add(Me.Label11)
         Me.Controls.Add(Me.Label3)
-        Me.Controls.Add(Me.轨项标高)
+        Me.Controls.Add(Me.设计标高)
         Me.Controls.Add(Me.Label7)
         Me.Controls.Add(Me.TextBox10)
         Me.Controls.Add(Me.TextBox11)
@@ -410,7 +410,7 @@ Partial Class Form9
     Friend WithEvents 理论宽度 As System.Windows.Forms.TextBox
     Friend WithEvents Label11 As System.Windows.Forms.Label
     Friend WithEvents Label3 As System.Windows.Forms.Label
-    Friend WithEvents 轨项标高 As System.Windows.Forms.TextBox
+    Friend WithEvents 设计标高 As System.Windows.Forms.TextBox
     Friend WithEvents Label7 As System.Windows.Forms.Label
     Friend WithEvents TextBox10 As System.Windows.Forms.TextBox
     Friend WithEvents TextBox11 As System.Windows.Forms.TextBox

@@ -48,7 +48,7 @@ Public Class Form9
             Me.Button1.Text = "测  量"
         End If
 
-        Dim svbfile() As String = {"路基参数.csv", "左路幅参数.csv", _
+        Dim scsvfile() As String = {"路基参数.csv", "左路幅参数.csv", _
  "右路幅参数.csv", "左幅填方参数.csv", _
  "右幅填方参数.csv", "左幅挖方参数.csv", _
  "右幅挖方参数.csv"}
@@ -61,13 +61,13 @@ Public Class Form9
         ' Each file is looked up as .csv, then .txt. If both are missing, Load stops and Button1
         ' stays disabled.
         For i = 0 To 6 Step +1
-            sfile(i) = path + "\参数文件\" + lujing + "\" + svbfile(i)
+            sfile(i) = path + "\参数文件\" + lujing + "\" + scsvfile(i)
             Dim finfo As IO.FileInfo = New IO.FileInfo(sfile(i))
             If finfo.Exists = False Then
                 sfile(i) = path + "\参数文件\" + lujing + "\" + stxtfile(i)
                 Dim finfo2 As IO.FileInfo = New IO.FileInfo(sfile(i))
                 If finfo2.Exists = False Then
-                    MsgBox("请添加以下参数文件:" & svbfile(i) & ",或者:" & stxtfile(i))
+                    MsgBox("请添加以下参数文件:" & scsvfile(i) & ",或者:" & stxtfile(i))
                     Exit Sub
                 End If
             End If
@@ -229,7 +229,7 @@ Public Class Form9
         Me.Button1.Enabled = True
     End Sub
 
-    Private Sub Button1_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         ' Errors do not stop the handler. Err.Number is checked after the Form1 calls to report
         ' bad input, and after 边坡计算.
         On Error Resume Next
@@ -345,7 +345,7 @@ Public Class Form9
         End If
 
 
-        轨项标高.Text = Math.Round(gaochen, 3)
+        设计标高.Text = Math.Round(gaochen, 3)
         路幅计算()
 
         '--------------------------------------------原主程序--------------------------------------------------------
@@ -621,7 +621,7 @@ Public Class Form9
         Using w As IO.StreamWriter = New IO.StreamWriter(fn, True, System.Text.Encoding.Default)
             Dim ashijian As Date = Now
             thedate = ashijian.ToString("M月dd日HH时mm分")
-            w.WriteLine(thedate & "," & Me.TextBox6.Text & "," & Me.偏距.Text & "," & Me.轨项标高.Text & _
+            w.WriteLine(thedate & "," & Me.TextBox6.Text & "," & Me.偏距.Text & "," & Me.设计标高.Text & _
             "," & Me.TextBox9.Text & "," & Me.TextBox10.Text & "," & Me.TextBox11.Text & "," & Me.TextBox6.Text & _
             "," & Me.理论宽度.Text & "," & Me.路肩标高.Text & "," & Me.挖填高度.Text & "," & Me.结构层厚.Text & _
             "," & Me.挂线高度.Text & "," & Me.改桩距离.Text & "," & Me.TextBox1.Text)
@@ -634,7 +634,7 @@ Public Class Form9
 
         Me.TextBox6.Text = ""
         Me.偏距.Text = ""
-        Me.轨项标高.Text = ""
+        Me.设计标高.Text = ""
         Me.TextBox9.Text = ""
         Me.TextBox10.Text = ""
         Me.TextBox11.Text = ""
@@ -676,8 +676,8 @@ Public Class Form9
         Next
 
         Form1.标高()
-        轨项标高.Text = Math.Round(gaochen, 3)
-        ' As in Button1_Click_1, the road-width tables take the entered chainage.
+        设计标高.Text = Math.Round(gaochen, 3)
+        ' As in Button1_Click, the road-width tables take the entered chainage.
         k = Me.TextBox6.Text
 
         路幅计算()

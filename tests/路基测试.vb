@@ -26,7 +26,7 @@ Public Class 路基测试
         Dim f = 按桩号("5", "95")
         ' Fill 6.0625: the 6 m level at 1:1.5 and a 2 m platform, then 0.0625 at 1:1.75.
         Assert.Equal({"3077", "5064", "102", "101.062", "填方总高度", "6.062", "23.609", "外移 18.609米", "上6.22米"},
-                     {f.TextBox9.Text, f.TextBox10.Text, f.轨项标高.Text, f.路肩标高.Text, f.Label3.Text, f.挖填高度.Text, f.理论宽度.Text, f.改桩距离.Text, f.挂线高度.Text})
+                     {f.TextBox9.Text, f.TextBox10.Text, f.设计标高.Text, f.路肩标高.Text, f.Label3.Text, f.挖填高度.Text, f.理论宽度.Text, f.改桩距离.Text, f.挂线高度.Text})
         f.TextBox11.Text = ""
         Assert.Equal({"请输入实测标高"}, 运行(AddressOf f.Button1.PerformClick))
     End Sub
