@@ -50,17 +50,16 @@ Public Class Form1
         On Error Resume Next
         lujing = ComboBox1.Text
         Dim fn As FileInfo
-        Dim direInfo As DirectoryInfo
         sFileName = path + "\保存文件" '如果不存在保存文件则创建
         fn = New FileInfo(sFileName)
         If Not fn.Exists Then
-            direInfo = Directory.CreateDirectory(path + "\保存文件")
+            Directory.CreateDirectory(path + "\保存文件")
         End If
         sFileName = path + "\保存文件\" + lujing
 
         fn = New FileInfo(sFileName)
         If Not fn.Exists Then
-            direInfo = Directory.CreateDirectory(path + "\保存文件\" + lujing)  '如果不在保存文件下创建路径名
+            Directory.CreateDirectory(path + "\保存文件\" + lujing)  '如果不在保存文件下创建路径名
         End If
         sFileName = path + "\参数文件\" + lujing + "\平面参数.txt"
 
@@ -194,7 +193,6 @@ Public Class Form1
         TextBox1.BackColor = Color.BurlyWood
         TextBox2.BackColor = Color.BurlyWood
         TextBox3.BackColor = Color.BurlyWood
-        TextBox4.BackColor = Color.BurlyWood
         TextBox4.BackColor = Color.BurlyWood
         ComboBox4.BackColor = Color.BurlyWood
         ComboBox2.BackColor = Color.BurlyWood
@@ -673,7 +671,7 @@ Public Class Form1
         Else
             k = xyk(1) / 2 + xyk(n5 + 1) / 2
         End If
-        Dim d直桩, wns As Decimal
+        Dim d直桩 As Decimal
 110:
         If jsff = 1 Then
             交点法中桩坐标()
@@ -694,8 +692,6 @@ Public Class Form1
         ' Sin(d直桩 - w + π/2) is the cosine of the angle between that bearing and the forward
         ' azimuth, so g below is the along-line part of the distance. The loop moves k by g until
         ' the point lies square to the line, within 0.000005.
-        wns = Math.Sin(d直桩 - w + Math.PI / 2)
-        i = Math.Abs(Math.Sin(d直桩 - w + Math.PI / 2))
         If Math.Abs(Math.Sin(d直桩 - w + Math.PI / 2)) < 0.000005 Then
             GoTo 200
         Else

@@ -41,7 +41,7 @@ Public Class Form8
         If c > max Then
             max = c
         End If
-        Dim d1 As New Double
+        Dim d1 As Double
         For d1 = 1 To Int(sdxyzd(sdxygs))
             k = d1
             Call 线元法积分计算()
@@ -119,8 +119,6 @@ Public Class Form8
         k = sdxyzd(sdxygs) / 2
 Loop1:
         Call 线元法积分计算()
-        c = c
-        d = d
         ' s is the measured point's offset from the outline point along the tangent. Stepping k by
         ' s moves toward the foot of the perpendicular, and the loop stops once the step is under
         ' 0.0005.

@@ -245,24 +245,21 @@ Public Class Form9
                 MsgBox("请输入实测X")
                 Exit Sub
             End If
-            Dim V3 As New DataTable
             ' Compute evaluates the text as an expression, so "100+2.5" is accepted and replaced
             ' by its result.
-            Me.TextBox9.Text = V3.Compute(Me.TextBox9.Text, "") ' 计算表达式
+            Me.TextBox9.Text = New DataTable().Compute(Me.TextBox9.Text, "") ' 计算表达式
 
             If Me.TextBox10.Text = "" Then
                 MsgBox("请输入实测Y")
                 Exit Sub
             End If
-            Dim V4 As New DataTable
-            Me.TextBox10.Text = V4.Compute(Me.TextBox10.Text, "") ' 计算表达式
+            Me.TextBox10.Text = New DataTable().Compute(Me.TextBox10.Text, "") ' 计算表达式
 
             If Me.TextBox11.Text = "" Then
                 MsgBox("请输入实测Z")
                 Exit Sub
             End If
-            Dim V5 As New DataTable
-            Me.TextBox11.Text = V5.Compute(Me.TextBox11.Text, "") ' 计算表达式
+            Me.TextBox11.Text = New DataTable().Compute(Me.TextBox11.Text, "") ' 计算表达式
 
             x = Me.TextBox9.Text
             y = Me.TextBox10.Text
@@ -286,22 +283,19 @@ Public Class Form9
                 MsgBox("请输入里程")
                 Exit Sub
             End If
-            Dim V As New DataTable
-            Me.TextBox6.Text = V.Compute(Me.TextBox6.Text, "") ' 计算表达式
+            Me.TextBox6.Text = New DataTable().Compute(Me.TextBox6.Text, "") ' 计算表达式
 
             If Me.偏距.Text = "" Then
                 MsgBox("请输入横偏距")
                 Exit Sub
             End If
-            Dim V2 As New DataTable
-            Me.偏距.Text = V2.Compute(Me.偏距.Text, "") ' 计算表达式
+            Me.偏距.Text = New DataTable().Compute(Me.偏距.Text, "") ' 计算表达式
 
             If Me.TextBox11.Text = "" Then
                 MsgBox("请输入实测标高")
                 Exit Sub
             End If
-            Dim V5 As New DataTable
-            Me.TextBox11.Text = V5.Compute(Me.TextBox11.Text, "") ' 计算表达式
+            Me.TextBox11.Text = New DataTable().Compute(Me.TextBox11.Text, "") ' 计算表达式
 
             k = Me.TextBox6.Text
             ' The internal offset m is shifted by 基本参数(0) and shifted back before display.
@@ -490,8 +484,7 @@ Public Class Form9
         If 结构层厚.Text = "" Then
             结构层厚.Text = 0
         Else
-            Dim V7 As New DataTable
-            结构层厚.Text = V7.Compute(结构层厚.Text, "") ' 计算表达式
+            结构层厚.Text = New DataTable().Compute(结构层厚.Text, "") ' 计算表达式
         End If
 
         ' Beyond 路基宽 + 5 the 挂线高度 box keeps its old text.
@@ -619,8 +612,7 @@ Public Class Form9
         ' Appends one record per save. TextBox1 can hold line breaks, so a record may span several
         ' lines.
         Using w As IO.StreamWriter = New IO.StreamWriter(fn, True, System.Text.Encoding.Default)
-            Dim ashijian As Date = Now
-            thedate = ashijian.ToString("M月dd日HH时mm分")
+            thedate = Now.ToString("M月dd日HH时mm分")
             w.WriteLine(thedate & "," & Me.TextBox6.Text & "," & Me.偏距.Text & "," & Me.设计标高.Text & _
             "," & Me.TextBox9.Text & "," & Me.TextBox10.Text & "," & Me.TextBox11.Text & "," & Me.TextBox6.Text & _
             "," & Me.理论宽度.Text & "," & Me.路肩标高.Text & "," & Me.挖填高度.Text & "," & Me.结构层厚.Text & _
@@ -659,8 +651,7 @@ Public Class Form9
             MsgBox("未输入查询里程！")
             Exit Sub
         End If
-        Dim V As New DataTable
-        Me.TextBox6.Text = V.Compute(Me.TextBox6.Text, "") ' 计算表达式
+        Me.TextBox6.Text = New DataTable().Compute(Me.TextBox6.Text, "") ' 计算表达式
 
         If Me.偏距.Text = "" Then
             MsgBox("未输入查询偏距！")
