@@ -60,7 +60,7 @@ Public Class Form9
 
         ' Each file is looked up as .csv, then .txt. If both are missing, Load stops and Button1
         ' stays disabled.
-        For i = 0 To 6 Step +1
+        For i = 0 To 6
             sfile(i) = path + "\参数文件\" + lujing + "\" + scsvfile(i)
             Dim finfo As IO.FileInfo = New IO.FileInfo(sfile(i))
             If finfo.Exists = False Then
@@ -98,10 +98,10 @@ Public Class Form9
         ' width, as used by 路幅计算.
         ReDim 左路幅(n11, 5)
         Using reader As New IO.StreamReader(sfile(1), System.Text.Encoding.Default) ' 左路幅参数.CSV
-            For i = 0 To n11 Step +1
+            For i = 0 To n11
                 al = reader.ReadLine
                 hang = Split(al, ",")
-                For n = 1 To 5 Step +1
+                For n = 1 To 5
                     左路幅(i, n) = hang(n - 1)
                 Next
             Next
@@ -120,10 +120,10 @@ Public Class Form9
         End Using
         ReDim 右路幅(n12, 5)
         Using reader As New IO.StreamReader(sfile(2), System.Text.Encoding.Default) ' 右路幅参数.CSV
-            For i = 0 To n12 Step +1
+            For i = 0 To n12
                 al = reader.ReadLine
                 hang = Split(al, ",")
-                For n = 1 To 5 Step +1
+                For n = 1 To 5
                     右路幅(i, n) = hang(n - 1)
                 Next
             Next
@@ -145,10 +145,10 @@ Public Class Form9
         ' height, ratio, platform width.
         ReDim 左填方(n13, 3 * 基本参数(4))
         Using reader As New IO.StreamReader(sfile(3), System.Text.Encoding.Default) ' 左填方参数.CSV
-            For i = 0 To n13 Step +1
+            For i = 0 To n13
                 al = reader.ReadLine
                 hang = Split(al, ",")
-                For n = 1 To 3 * 基本参数(4) Step +1
+                For n = 1 To 3 * 基本参数(4)
                     左填方(i, n) = hang(n - 1)
                 Next
             Next
@@ -168,10 +168,10 @@ Public Class Form9
         End Using
         ReDim 右填方(n14, 3 * 基本参数(5))
         Using reader As New IO.StreamReader(sfile(4), System.Text.Encoding.Default) ' 右填方参数.CSV
-            For i = 0 To n14 Step +1
+            For i = 0 To n14
                 al = reader.ReadLine
                 hang = Split(al, ",")
-                For n = 1 To 3 * 基本参数(5) Step +1
+                For n = 1 To 3 * 基本参数(5)
                     右填方(i, n) = hang(n - 1)
                 Next
             Next
@@ -193,10 +193,10 @@ Public Class Form9
         ' column 4.
         ReDim 左挖方(n15, 3 * 基本参数(6) + 2)
         Using reader As New IO.StreamReader(sfile(5), System.Text.Encoding.Default) ' 左挖方参数.CSV
-            For i = 0 To n15 Step +1
+            For i = 0 To n15
                 al = reader.ReadLine
                 hang = Split(al, ",")
-                For n = 1 To 3 * 基本参数(6) + 2 Step +1
+                For n = 1 To 3 * 基本参数(6) + 2
                     左挖方(i, n) = hang(n - 1)
                 Next
             Next
@@ -217,10 +217,10 @@ Public Class Form9
         End Using
         ReDim 右挖方(n16, 3 * 基本参数(7) + 2)
         Using reader As New IO.StreamReader(sfile(6), System.Text.Encoding.Default) ' 右挖方参数.CSV
-            For i = 0 To n16 Step +1
+            For i = 0 To n16
                 al = reader.ReadLine
                 hang = Split(al, ",")
-                For n = 1 To 3 * 基本参数(7) + 2 Step +1
+                For n = 1 To 3 * 基本参数(7) + 2
                     右挖方(i, n) = hang(n - 1)
                 Next
             Next
@@ -304,7 +304,7 @@ Public Class Form9
 
             ' For each dlqk entry the chainage passes, k shifts by dlqk(i) - dlhk(i). Example:
             ' dlqk 1000, dlhk 1020, k 1050 becomes 1030.
-            For i = 1 To n2 Step +1
+            For i = 1 To n2
                 If k > dlqk(i) Then
                     k = k + dlqk(i) - dlhk(i)
                 End If
@@ -344,7 +344,7 @@ Public Class Form9
 
         '--------------------------------------------原主程序--------------------------------------------------------
 
-        gaochen = gaochen - 1 * 基本参数(3) - 1 * 路基横坡 * 基本参数(0)
+        gaochen = gaochen - 1 * 基本参数(3) - 路基横坡 * 基本参数(0)
 
         ' 基本参数(1) is the cut width and 基本参数(2) the fill width, matching the labels in
         ' Button5_Click.
@@ -417,9 +417,9 @@ Public Class Form9
             ' Finds the table segment that holds chainage k. lcc is the distance from the segment
             ' start and duan is the segment length. Example: rows at 100 and 200 with heights 8
             ' and 10, k = 150: lcc = 50, duan = 100, height 8 + 50 × 2 / 100 = 9.
-            If 1 * k >= 1 * 边坡参数(i - 1, 1) And 1 * k <= 1 * 边坡参数(i, 1) Then
+            If k >= 1 * 边坡参数(i - 1, 1) And k <= 1 * 边坡参数(i, 1) Then
                 duan = 1 * 边坡参数(i, 1) - 1 * 边坡参数(i - 1, 1)
-                lcc = 1 * k - 1 * 边坡参数(i - 1, 1)
+                lcc = k - 1 * 边坡参数(i - 1, 1)
                 Exit For
             End If
         Next
@@ -427,10 +427,10 @@ Public Class Form9
         If zzb > 路肩高 Then
             ' Cut sections add table columns 2 and 3 to the width before the slope levels start.
             ' Column 3 also reduces the height left for the slopes, scaled by 基本参数(8).
-            u = 路基宽 + 1 * 边坡参数(i - 1, 2) + 1 * lcc * (1 * 边坡参数(i, 2) - 1 * 边坡参数(i - 1, 2)) / duan
-            u = u + 1 * 边坡参数(i - 1, 3) + 1 * lcc * (1 * 边坡参数(i, 3) - 1 * 边坡参数(i - 1, 3)) / duan
+            u = 路基宽 + 1 * 边坡参数(i - 1, 2) + lcc * (1 * 边坡参数(i, 2) - 1 * 边坡参数(i - 1, 2)) / duan
+            u = u + 1 * 边坡参数(i - 1, 3) + lcc * (1 * 边坡参数(i, 3) - 1 * 边坡参数(i - 1, 3)) / duan
 
-            wtzgd = wtzgd - (1 * 边坡参数(i - 1, 3) + 1 * lcc * (1 * 边坡参数(i, 3) - 1 * 边坡参数(i - 1, 3)) / duan) * 基本参数(8)
+            wtzgd = wtzgd - (1 * 边坡参数(i - 1, 3) + lcc * (1 * 边坡参数(i, 3) - 1 * 边坡参数(i - 1, 3)) / duan) * 基本参数(8)
         End If
         TextBox1.Text = ""
 
@@ -439,9 +439,9 @@ Public Class Form9
         ' remaining × ratio. Otherwise the level's height and platform are used up. Example:
         ' remaining 10, level height 8, ratio 1.5, platform 2, 基本参数(8) = 0: u gains 2 + 12 and the
         ' remaining height drops to 2.
-        For n19 = c1 To c2 Step + 3
-            边坡高 = 1 * 边坡参数(i - 1, n19) + 1 * lcc * (1 * 边坡参数(i, n19) - 1 * 边坡参数(i - 1, n19)) / duan
-            坡比 = 1 * 边坡参数(i - 1, n19 + 1) + 1 * lcc * (1 * 边坡参数(i, n19 + 1) - 1 * 边坡参数(i - 1, n19 + 1)) / duan
+        For n19 = c1 To c2 Step 3
+            边坡高 = 1 * 边坡参数(i - 1, n19) + lcc * (1 * 边坡参数(i, n19) - 1 * 边坡参数(i - 1, n19)) / duan
+            坡比 = 1 * 边坡参数(i - 1, n19 + 1) + lcc * (1 * 边坡参数(i, n19 + 1) - 1 * 边坡参数(i - 1, n19 + 1)) / duan
             边坡(((n19 - c1) / 3 + 1), 2) = 边坡高
             边坡(((n19 - c1) / 3 + 1), 3) = 坡比
             If wtzgd < 边坡高 Or n19 = c2 Then
@@ -465,7 +465,7 @@ Public Class Form9
                 Exit For
             Else
 
-                平台宽 = 1 * 边坡参数(i - 1, n19 + 2) + 1 * lcc * (1 * 边坡参数(i, n19 + 2) - 1 * 边坡参数(i - 1, n19 + 2)) / duan
+                平台宽 = 1 * 边坡参数(i - 1, n19 + 2) + lcc * (1 * 边坡参数(i, n19 + 2) - 1 * 边坡参数(i - 1, n19 + 2)) / duan
 
                 wtzgd = wtzgd - 基本参数(8) * 平台宽
 
@@ -505,13 +505,13 @@ Public Class Form9
         End If
 
         断面提示 = "往小里程" + CStr(Math.Round(lcc, 3)) + "米有变化断面" + vbCrLf + "往大里程" + CStr(Math.Round(duan - lcc, 3)) + "米有变化断面"
-        Me.MenuItem1.Enabled = 1
+        Me.MenuItem1.Enabled = True
         ' Only offered when the toe fell on level 2 or later, since there must be a platform to
         ' drop.
         If (n19 - c1) / 3 > 0 Then
-            Me.MenuItem2.Enabled = 1
+            Me.MenuItem2.Enabled = True
         Else
-            Me.MenuItem2.Enabled = 0
+            Me.MenuItem2.Enabled = False
         End If
     End Sub
     ''' <summary>
@@ -524,8 +524,8 @@ Public Class Form9
         ' Remove the last platform width and the toe level's slope width, then add the merged
         ' height at the previous level's ratio. Example: platform 2, toe ratio 1.75, remaining 2,
         ' previous ratio 1.5, 基本参数(8) = 0: u changes by -2 - 3.5 + 3 = -2.5.
-        u = u - 1 * 边坡(((n19 - c1) / 3), 1) - wtzgd * 1 * 边坡(((n19 - c1) / 3 + 1), 3)
-        u = u + (1 * wtzgd + 1 * 边坡(((n19 - c1) / 3), 1) * 基本参数(8)) * 边坡(((n19 - c1) / 3), 3)
+        u = u - 边坡(((n19 - c1) / 3), 1) - wtzgd * 边坡(((n19 - c1) / 3 + 1), 3)
+        u = u + (wtzgd + 边坡(((n19 - c1) / 3), 1) * 基本参数(8)) * 边坡(((n19 - c1) / 3), 3)
 
         Me.理论宽度.Text = Math.Round(u, 3)
 
@@ -535,20 +535,20 @@ Public Class Form9
             改桩距离.Text = "外移 " & Math.Abs(Math.Round(Math.Abs(m) - u, 3)) & "米"
         End If
 
-        边坡(((n19 - c1) / 3), 2) = (1 * wtzgd + 1 * 边坡(((n19 - c1) / 3), 1) * 基本参数(8)) + 1 * 边坡(((n19 - c1) / 3), 2)
+        边坡(((n19 - c1) / 3), 2) = (wtzgd + 边坡(((n19 - c1) / 3), 1) * 基本参数(8)) + 边坡(((n19 - c1) / 3), 2)
 
         TextBox1.Text = "按标高计算共" + CStr(((n19 - c1) / 3)) + "级边坡" + "路基宽" + CStr(Math.Round(路基宽, 3)) + "m" + "横坡" + _
                    CStr(Math.Round(路基横坡, 3)) + vbCrLf
         ' After this loop i equals (n19 - c1) / 3, so the closing line prints the merged level
         ' without a platform.
-        For i = 1 To ((n19 - c1) / 3 - 1) Step +1
+        For i = 1 To ((n19 - c1) / 3 - 1)
             TextBox1.Text = TextBox1.Text + "第" + CStr(i) + "级边坡高" + CStr(Math.Round(边坡(i, 2), 3)) + "m" + "坡比" + CStr(Math.Round(边坡(i, 3), 3)) + _
             "平台宽" + CStr(Math.Round(边坡(i, 1), 3)) + "m" + vbCrLf
         Next
         TextBox1.Text = TextBox1.Text + "第" + CStr(i) + "级边坡高" + CStr(Math.Round(边坡(i, 2), 3)) + "m" + "坡比" + CStr(Math.Round(边坡(i, 3), 3))
 
         ' Disabled after one use so the merge cannot be applied twice to the same result.
-        Me.MenuItem2.Enabled = 0
+        Me.MenuItem2.Enabled = False
     End Sub
     Public Sub 路幅计算()
         ' m = 0 uses the right table. If k lies outside the table, the values from the previous
@@ -565,23 +565,23 @@ Public Class Form9
         End If
         For i = 2 To n17
 
-            If 1 * k >= 1 * 路幅(i - 1, 1) And 1 * k <= 1 * 路幅(i, 1) Then
+            If k >= 1 * 路幅(i - 1, 1) And k <= 1 * 路幅(i, 1) Then
                 ' 1 selects linear interpolation. Any other value uses 3t² - 2t³, so t = 0.25
                 ' gives 0.15625 of the change.
                 If (基本参数(10)) = 1 Then
-                    加宽 = 路幅(i - 1, 2) + (1 * k - 1 * 路幅(i - 1, 1)) * (路幅(i, 2) - 路幅(i - 1, 2)) / (1 * 路幅(i, 1) - 1 * 路幅(i - 1, 1))
+                    加宽 = 路幅(i - 1, 2) + (k - 1 * 路幅(i - 1, 1)) * (路幅(i, 2) - 路幅(i - 1, 2)) / (1 * 路幅(i, 1) - 1 * 路幅(i - 1, 1))
                 Else
-                    加宽 = 路幅(i - 1, 2) + ((1 * k - 1 * 路幅(i - 1, 1)) ^ 2 / (1 * 路幅(i, 1) - 1 * 路幅(i - 1, 1)) ^ 2 * _
-                     (3 - 2 * (1 * k - 1 * 路幅(i - 1, 1)) / (1 * 路幅(i, 1) - 1 * 路幅(i - 1, 1)))) * (路幅(i, 2) - 路幅(i - 1, 2))
+                    加宽 = 路幅(i - 1, 2) + ((k - 1 * 路幅(i - 1, 1)) ^ 2 / (1 * 路幅(i, 1) - 1 * 路幅(i - 1, 1)) ^ 2 * _
+                     (3 - 2 * (k - 1 * 路幅(i - 1, 1)) / (1 * 路幅(i, 1) - 1 * 路幅(i - 1, 1)))) * (路幅(i, 2) - 路幅(i - 1, 2))
                 End If
-                隔离带 = 路幅(i - 1, 3) + (1 * k - 1 * 路幅(i - 1, 1)) * (路幅(i, 3) - 路幅(i - 1, 3)) / (1 * 路幅(i, 1) - 1 * 路幅(i - 1, 1))
-                路肩宽度 = 路幅(i - 1, 5) + (1 * k - 1 * 路幅(i - 1, 1)) * (路幅(i, 5) - 路幅(i - 1, 5)) / (1 * 路幅(i, 1) - 1 * 路幅(i - 1, 1))
+                隔离带 = 路幅(i - 1, 3) + (k - 1 * 路幅(i - 1, 1)) * (路幅(i, 3) - 路幅(i - 1, 3)) / (1 * 路幅(i, 1) - 1 * 路幅(i - 1, 1))
+                路肩宽度 = 路幅(i - 1, 5) + (k - 1 * 路幅(i - 1, 1)) * (路幅(i, 5) - 路幅(i - 1, 5)) / (1 * 路幅(i, 1) - 1 * 路幅(i - 1, 1))
 
                 If (基本参数(9)) = 1 Then
-                    路基横坡 = 路幅(i - 1, 4) + (1 * k - 1 * 路幅(i - 1, 1)) * (路幅(i, 4) - 路幅(i - 1, 4)) / (1 * 路幅(i, 1) - 1 * 路幅(i - 1, 1))
+                    路基横坡 = 路幅(i - 1, 4) + (k - 1 * 路幅(i - 1, 1)) * (路幅(i, 4) - 路幅(i - 1, 4)) / (1 * 路幅(i, 1) - 1 * 路幅(i - 1, 1))
                 Else
-                    路基横坡 = 路幅(i - 1, 4) + ((1 * k - 1 * 路幅(i - 1, 1)) ^ 2 / (1 * 路幅(i, 1) - 1 * 路幅(i - 1, 1)) ^ 2 * _
-                    (3 - 2 * (1 * k - 1 * 路幅(i - 1, 1)) / (1 * 路幅(i, 1) - 1 * 路幅(i - 1, 1)))) * (路幅(i, 4) - 路幅(i - 1, 4))
+                    路基横坡 = 路幅(i - 1, 4) + ((k - 1 * 路幅(i - 1, 1)) ^ 2 / (1 * 路幅(i, 1) - 1 * 路幅(i - 1, 1)) ^ 2 * _
+                    (3 - 2 * (k - 1 * 路幅(i - 1, 1)) / (1 * 路幅(i, 1) - 1 * 路幅(i - 1, 1)))) * (路幅(i, 4) - 路幅(i - 1, 4))
                 End If
 
 
@@ -660,7 +660,7 @@ Public Class Form9
 
         k = Me.TextBox6.Text
         m = Me.偏距.Text
-        For i = 1 To n2 Step +1
+        For i = 1 To n2
             If k > dlqk(i) Then
                 k = k + dlqk(i) - dlhk(i)
             End If
@@ -681,7 +681,7 @@ Public Class Form9
         TextBox1.Text = TextBox1.Text + "路基横坡度：" & Math.Round(路基横坡, 4) & vbCrLf
 
 
-        gaochen = gaochen - 1 * 基本参数(3) - 1 * 路基横坡 * 基本参数(0)
+        gaochen = gaochen - 1 * 基本参数(3) - 路基横坡 * 基本参数(0)
 
         路基宽 = 1 * 基本参数(1) + 加宽
 
