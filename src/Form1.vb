@@ -10,8 +10,6 @@ Public Class Form1
         Dim folders As DirectoryInfo() = root.GetDirectories("*") '查看参数文件下有多少个文件夹
         项目个数 = UBound(folders)
 
-        ' UBound is the count minus 1, so the loop covers every folder and is skipped when there
-        ' are none.
         For i = 0 To 项目个数
             ComboBox1.Items.Add(folders(i).Name) '将文件夹的名字添加到comboox1且完成
         Next
@@ -22,8 +20,7 @@ Public Class Form1
         If fi.Exists Then
             Using sr2 As New StreamReader(path + "\上次设置.xch", System.Text.Encoding.Default)
                 ' The file holds one line of eleven comma fields in the order MenuItem1_Click
-                ' writes them. Under On Error Resume Next, a missing field skips only its own
-                ' assignment.
+                ' writes them.
                 al = sr2.ReadLine
                 hang = Split(al, ",")
                 ComboBox7.Text = hang(0)
@@ -110,8 +107,7 @@ Public Class Form1
         n3 = 0
         Do
             al = sr2.ReadLine
-            ' ReadLine gives Nothing at end of file, and VB compares Nothing equal to "". So
-            ' counting stops at the first blank line or at the end, with at most 301 rows.
+            ' Counting stops at the first blank line or at the end, with at most 301 rows.
             If al = "" Then
                 Exit Do
             End If

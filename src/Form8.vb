@@ -74,8 +74,6 @@ Public Class Form8
             '//打开一个数据流阅读器
             n6 = 0
             Do
-                ' ReadLine returns Nothing at end of file, and VB compares Nothing equal to "", so
-                ' both a blank line and end of file stop reading.
                 al = myReader.ReadLine()
                 '//读取第1行数据，并赋给字符串变量al
                 If al = "" Then        '//如果读取失败，则系统关闭阅读器

@@ -73,7 +73,7 @@ Public Class Form9
             End If
         Next
 
-        Using reader As New IO.StreamReader(sfile(0), System.Text.Encoding.Default) ' 基本参数 基本参数.CSV
+        Using reader As New IO.StreamReader(sfile(0), System.Text.Encoding.Default) ' 基本参数 路基参数.CSV
             al = reader.ReadLine
             ' The first line is a header; only the second line holds the parameters.
             al = reader.ReadLine
@@ -81,9 +81,8 @@ Public Class Form9
         End Using
 
         Using reader As New IO.StreamReader(sfile(1), System.Text.Encoding.Default) ' 左路幅参数.CSV
-            ' Counts lines until an empty line or end of file; ReadLine's Nothing compares equal
-            ' to "". The count ends one lower, as the last row index. Example: 3 lines give n11 =
-            ' 2 and rows 0..2.
+            ' Counts lines until an empty line or end of file. The count ends one lower, as the
+            ' last row index. Example: 3 lines give n11 = 2 and rows 0..2.
             n11 = 0
             Do
                 al = reader.ReadLine
@@ -341,8 +340,6 @@ Public Class Form9
 
         设计标高.Text = Math.Round(gaochen, 3)
         路幅计算()
-
-        '--------------------------------------------原主程序--------------------------------------------------------
 
         gaochen = gaochen - 1 * 基本参数(3) - 路基横坡 * 基本参数(0)
 

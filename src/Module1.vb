@@ -1,17 +1,9 @@
-''' <summary>
-''' Module members are shared program-wide, so every form reads and writes the same single copy of
-''' this state.
-''' </summary>
 Module Module1
     Public lujing As String
     Public path As String
     Public sFileName As String
     Public dlqk() As Object
     Public dlhk() As Object
-    ''' <summary>
-    ''' Arrays declared without bounds stay Nothing until ReDim, so indexing any of them first
-    ''' throws.
-    ''' </summary>
     Public 起点里程() As Decimal
     Public 交点里程() As Decimal
     Public 交点X() As Decimal
@@ -52,9 +44,6 @@ Module Module1
     Public xyr1() As Object
     Public xyr2() As Object
     Public xycd() As Object
-    ''' <summary>
-    ''' Bound 3 gives four elements, indices 0 to 3.
-    ''' </summary>
     Public zc(3) As Object
     Public zcm(3) As Object
     Public hang() As String
@@ -65,9 +54,6 @@ Module Module1
     Public zcn As Object
     Public zcb As Object
     Public 有无导线参数 As Boolean = True
-    ''' <summary>
-    ''' The As clause types every name in the list, so all six are Object.
-    ''' </summary>
     Public 仪器, 数据方式, spj, szj, gca, xj As Object
     Public 起点曲率, 终点曲率, spjl, zx, zy, zz, zyi, zjg As Decimal
     Public v1, c, z, d, n, s, k, m, w, g, gaochen, x, y, u, ls3, o, h, q As Decimal
